@@ -1,0 +1,89 @@
+Option Strict Off
+Option Explicit On
+Imports System
+Imports Microsoft.Win32
+Module Main
+	Sub main()
+
+        Dim strContextKey As String
+        ' The menu entry sits under the file type's ProgID, not under the extension, so the
+        ' extension's default value is read first. For example, if ".jpg" names "jpegfile", the
+        ' key removed is "jpegfile\shell\Add Watermark".
+        strContextKey = GetRegValue(Registry.ClassesRoot, ".bmp", "")
+        DeleteRegKey(Registry.ClassesRoot, strContextKey & "\shell\Add Watermark")
+
+        strContextKey = GetRegValue(Registry.ClassesRoot, ".jpg", "")
+        DeleteRegKey(Registry.ClassesRoot, strContextKey & "\shell\Add Watermark")
+
+        strContextKey = GetRegValue(Registry.ClassesRoot, ".jpeg", "")
+        DeleteRegKey(Registry.ClassesRoot, strContextKey & "\shell\Add Watermark")
+
+        strContextKey = GetRegValue(Registry.ClassesRoot, ".gif", "")
+        DeleteRegKey(Registry.ClassesRoot, strContextKey & "\shell\Add Watermark")
+
+        strContextKey = GetRegValue(Registry.ClassesRoot, ".png", "")
+        DeleteRegKey(Registry.ClassesRoot, strContextKey & "\shell\Add Watermark")
+
+        strContextKey = GetRegValue(Registry.ClassesRoot, ".tif", "")
+        DeleteRegKey(Registry.ClassesRoot, strContextKey & "\shell\Add Watermark")
+
+        strContextKey = GetRegValue(Registry.ClassesRoot, ".tiff", "")
+        DeleteRegKey(Registry.ClassesRoot, strContextKey & "\shell\Add Watermark")
+
+
+        ' This removes settings only for the user running the uninstaller.
+        DeleteRegKey(Registry.CurrentUser, "Software\Landaren\uMark Pro")
+
+
+        If System.IO.File.Exists(Application.StartupPath & "\uMarkLicense.ulc") Then System.IO.File.Delete(Application.StartupPath & "\uMarkLicense.ulc")
+
+        Dim strFile As String
+        Dim strDir As String
+        ' Only files directly inside each presets folder are deleted. Subfolders and the folders
+        ' themselves remain.
+        For Each strFile In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Text")
+            System.IO.File.Delete(strFile)
+        Next
+        For Each strDir In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Logo")
+            System.IO.File.Delete(strDir)
+        Next
+
+	End Sub
+	Sub SetRegValue(ByVal HKey As Microsoft.Win32.RegistryKey, ByVal SubKey As String, ByVal ValueName As String, ByVal ValueData As String)
+		
+		Dim TempKey As Microsoft.Win32.RegistryKey
+		
+		Try 
+			TempKey = HKey.CreateSubKey(SubKey)
+			TempKey.SetValue(ValueName, ValueData)
+			TempKey = Nothing
+		Catch ex As Exception
+		End Try
+		
+	End Sub
+	
+	Function GetRegValue(ByVal HKey As Microsoft.Win32.RegistryKey, ByVal SubKey As String, ByVal ValueName As String) As String
+		Try
+			Dim TempKey As Microsoft.Win32.RegistryKey
+			' CreateSubKey opens the key, creating it if absent. Any failure leaves the result
+			' Nothing.
+			TempKey = HKey.CreateSubKey(SubKey)
+			GetRegValue = CType(TempKey.GetValue(ValueName), String)
+		Catch ex As Exception
+		End Try
+		
+	End Function
+	
+	Sub DeleteRegKey(ByVal HKey As Microsoft.Win32.RegistryKey, ByVal SubKey As String)
+		Try 
+			' DeleteSubKeyTree throws on a missing key, so existence is checked first. Other
+			' errors are swallowed so one failed key does not stop the rest of the cleanup.
+			If Not HKey.OpenSubKey(SubKey) Is Nothing Then
+				HKey.DeleteSubKeyTree(SubKey)
+			End If
+		Catch ex As Exception
+		End Try
+		
+	End Sub
+	
+End Module
