@@ -78,6 +78,21 @@ Module Main
         m_Handler.Run(args)
     End Sub
 
+    Private Sub StartUp(ByVal sender As Object, ByVal e As StartUpEventArgs)
+        If e.NewInstance Then
+            SetFirstRunRegistry()
+            InstallationDate = GetInstallationDate()
+            Dim Splash As New frmSplash
+            Splash.ShowDialog()
+            ReadTips()
+            m_MainForm = frmMain.Instance
+            Application.Run(m_MainForm)
+        ElseIf Not m_MainForm Is Nothing Then
+            'A later start hands its files to the running window, on the window's own thread.
+            m_MainForm.Invoke(New frmMain.AddImagesDelegate(AddressOf m_MainForm.AddImages), New Object() {e.Args})
+        End If
+    End Sub
+
 #Region "Watermark Function"
     Public Function AddText(ByVal SourceImage As Image) As Image
         'We create a bitmap with the source image

@@ -198,6 +198,11 @@ Partial Public Class frmMain
         swr = Nothing
     End Sub
 
+    Private Function BooleanToShort(ByVal Value As Boolean) As Short
+        If Value Then Return 1
+        Return 0
+    End Function
+
     Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
         Me.CanLoad = False
         frmLoadSetings.Mode = frmLoadSetings.LoadMode.Logo
