@@ -5,7 +5,7 @@ Partial Public Class frmMain
         End
     End Sub
 
-    Private Sub btnAddImages_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddImages.Click
+    Private Sub btnAddImages_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddImages.Click, MenuItem2.Click, MenuItem40.Click
         If OpenFileDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             Dim c As Integer
             If OpenFileDialog1.FileNames.Length = 0 Then Exit Sub
@@ -21,7 +21,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
+    Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click, MenuItem28.Click, MenuItem41.Click
         For Each i As ListViewItem In lvImages.Items
             If i.Selected Then
                 i.Remove()
@@ -30,7 +30,7 @@ Partial Public Class frmMain
         CheckImageCount()
     End Sub
 
-    Private Sub btnRemoveAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveAll.Click
+    Private Sub btnRemoveAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveAll.Click, MenuItem29.Click, MenuItem42.Click
         lvImages.Items.Clear()
         picPreview.Image = Nothing
         CheckImageCount()

@@ -551,6 +551,12 @@ Partial Public Class frmMain
     Private Sub rbResizeAbsolute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbResizeAbsolute.CheckedChanged
         ResizeCheck()
     End Sub
+
+    Private Sub chkAspectRatio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAspectRatio.CheckedChanged
+        ResizeCheck()
+        ' Locking the aspect ratio makes the height percentage follow the width.
+        If chkAspectRatio.Checked Then txtPercentageH.Text = txtPercentageW.Text
+    End Sub
 #End Region
 
 #Region " Saving Tab "
@@ -658,6 +664,18 @@ Partial Public Class frmMain
             If chkAspectRatio.Checked Then
                 txtPercentageH.Text = txtPercentageW.Text
             End If
+        End If
+    End Sub
+
+    Private Sub txtAbsolute_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAbsoluteW.TextChanged, txtAbsoluteH.TextChanged
+        ' Blank is valid here: absolute resizing takes a width, a height or both. Input that is
+        ' not a number, or is negative, is cleared.
+        Dim txtAbsolute As TextBox = CType(sender, TextBox)
+        If txtAbsolute.Text.Trim = "" Then
+        ElseIf Not IsNumeric(txtAbsolute.Text) Then
+            txtAbsolute.Text = ""
+        ElseIf CInt(txtAbsolute.Text) < 0 Then
+            txtAbsolute.Text = ""
         End If
     End Sub
 

@@ -117,6 +117,84 @@ Partial Public Class frmMain
         Me.CanLoad = True
     End Sub
 
+    Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
+        Dim FileName As String
+        Dim overw As Boolean
+        Dim SetName As String
+        ' As for logo settings, overw is False only when the user agreed to overwrite the setting
+        ' already loaded.
+        If LoadedTextSettings = "" Then
+            SetName = InputBox("Enter the name for the current setting", "Save Text Watermark Settings")
+            overw = True
+        Else
+            If MsgBox("Overwrite existing settings on " & LoadedTextSettings & "?", 36) = MsgBoxResult.Yes Then
+                SetName = LoadedTextSettings
+                overw = False
+            Else
+                SetName = InputBox("Enter the name for the current setting", "Save Text Watermark Settings")
+                overw = True
+            End If
+        End If
+
+        If SetName.Trim = "" Then Exit Sub
+
+        If Not Directory.Exists(Application.StartupPath & "\Settings\Text") Then
+            Directory.CreateDirectory(Application.StartupPath & "\Settings\Text")
+        End If
+        FileName = Application.StartupPath & "\Settings\Text\" & SetName & ".ust"
+
+        If File.Exists(FileName) And overw = True Then
+            If MsgBox("A setting with the same name exists. Overwrite?", 36) = MsgBoxResult.No Then Exit Sub
+        End If
+
+        LoadedTextSettings = SetName
+        sbMain.Panels(2).Text = LoadedTextSettings
+
+        Dim swr As New StreamWriter(FileName, False)
+
+        ' Element names match the ones the text loader compares against. Line breaks are kept
+        ' as |BR|, and Style leaves out underline and strikeout, which the loader adds from their
+        ' own elements after it.
+        swr.WriteLine("<?xml version=""1.0""?>")
+        swr.WriteLine("<TextSettings>")
+        swr.WriteLine("<Text>" & Security.SecurityElement.Escape(txtText.Text.Replace(vbNewLine, "|BR|")) & "</Text>")
+        swr.WriteLine("<Font>")
+        swr.WriteLine("<Name>" & TextFont.Name & "</Name>")
+        swr.WriteLine("<Size>" & TextFont.Size.ToString & "</Size>")
+        swr.WriteLine("<Style>" & CInt(TextFont.Style And Not (FontStyle.Underline Or FontStyle.Strikeout)).ToString & "</Style>")
+        swr.WriteLine("<Underline>" & BooleanToShort(TextFont.Underline).ToString & "</Underline>")
+        swr.WriteLine("<Strike>" & BooleanToShort(TextFont.Strikeout).ToString & "</Strike>")
+        swr.WriteLine("</Font>")
+        swr.WriteLine("<Shadow>" & BooleanToShort(chkShadow.Checked).ToString & "</Shadow>")
+        swr.WriteLine("<Color>" & lblTextColor.BackColor.ToArgb.ToString & "</Color>")
+        swr.WriteLine("<ShadowColor>" & lblShadowColor.BackColor.ToArgb.ToString & "</ShadowColor>")
+        swr.WriteLine("<Opacity>" & trkBarTextOpacity.Value.ToString & "</Opacity>")
+        swr.WriteLine("<RotateDegree>" & nudRotateDegree.Value.ToString & "</RotateDegree>")
+        If rbPreset.Checked = True Then
+            swr.WriteLine("<Positioning>Preset</Positioning>")
+        ElseIf rbCustom.Checked = True Then
+            swr.WriteLine("<Positioning>Custom</Positioning>")
+        End If
+        swr.WriteLine("<PresetPosition>")
+        swr.WriteLine("<Align>" & CInt(Me.btnPosition.TextAlign).ToString & "</Align>")
+        swr.WriteLine("<MoveBy>" & txtMove.Text & "</MoveBy>")
+        swr.WriteLine("<MoveUp>" & TextMoveUp.ToString & "</MoveUp>")
+        swr.WriteLine("<MoveLeft>" & TextMoveLeft.ToString & "</MoveLeft>")
+        swr.WriteLine("</PresetPosition>")
+        swr.WriteLine("<CustomPosition>")
+        swr.WriteLine("<Left>" & txtTextX.Text & "</Left>")
+        swr.WriteLine("<Top>" & txtTextY.Text & "</Top>")
+        swr.WriteLine("</CustomPosition>")
+        swr.WriteLine("<HTiling>" & BooleanToShort(Me.chkHTiling.Checked).ToString & "</HTiling>")
+        swr.WriteLine("<HSpacing>" & txtHSpacing.Text & "</HSpacing>")
+        swr.WriteLine("<VTiling>" & BooleanToShort(Me.chkVTiling.Checked).ToString & "</VTiling>")
+        swr.WriteLine("<VSpacing>" & txtVSpacing.Text & "</VSpacing>")
+        swr.WriteLine("</TextSettings>")
+
+        swr.Close()
+        swr = Nothing
+    End Sub
+
     Private Sub MenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem34.Click
         Dim FileName As String
         Dim overw As Boolean
