@@ -583,6 +583,94 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
+        If txtSavePath.Text.Trim = "" Then
+            MsgBox("Please choose the folder to save the watermarked images in.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        ' LoadPreview gathers the Text and Logo tabs into the watermark settings, and bText and
+        ' bLogo tell which of the two are used.
+        LoadPreview()
+        Dim Logo As Image = Nothing
+        If bLogo Then Logo = Image.FromFile(txtLogoPath.Text)
+        Dim Count As Integer
+        For Each Item As ListViewItem In lvImages.Items
+            Dim Source As Image = Image.FromFile(Item.Text)
+            Dim Format As ImageFormat = Source.RawFormat
+            Dim Target As Image = Source
+            ' The text is drawn first and the logo over it, as in the preview.
+            If bText Then Target = AddText(Target)
+            If bLogo Then Target = AddLogo(Target, Logo)
+            Dim NewSize As Size = ResizedSize(Target.Size)
+            If NewSize <> Target.Size Then Target = New Bitmap(Target, NewSize)
+            ' The trial stamp goes on last, so resizing does not shrink it.
+            Target = AdduMark(Target)
+            Source.Dispose()
+
+            Count += 1
+            Dim SaveName As String = IO.Path.Combine(txtSavePath.Text, OutputName(Item.Text, Count))
+            Select Case cmbOutputFormat.Text
+                Case "JPG"
+                    Dim Quality As New EncoderParameters(1)
+                    Quality.Param(0) = New EncoderParameter(Encoder.Quality, CLng(nudJPGQuality.Value))
+                    Target.Save(SaveName & ".jpg", GetEncoderInfo("image/jpeg"), Quality)
+                Case "BMP"
+                    Target.Save(SaveName & ".bmp", ImageFormat.Bmp)
+                Case "GIF"
+                    Target.Save(SaveName & ".gif", ImageFormat.Gif)
+                Case "PNG"
+                    Target.Save(SaveName & ".png", ImageFormat.Png)
+                Case "TIF"
+                    Target.Save(SaveName & ".tif", ImageFormat.Tiff)
+                Case Else 'Same as source
+                    Target.Save(SaveName & IO.Path.GetExtension(Item.Text), Format)
+            End Select
+            Target.Dispose()
+        Next
+        MsgBox(Count & " watermarked images were saved in " & txtSavePath.Text, MsgBoxStyle.Information)
+    End Sub
+
+    ''' <summary>
+    ''' The size a watermarked image is saved at, from the resize options. As the "!" message
+    ''' says, absolute width and height with the aspect ratio kept are the largest size the image
+    ''' is fitted into, and one of them alone gives the other from the aspect ratio.
+    ''' </summary>
+    Private Function ResizedSize(ByVal Original As Size) As Size
+        If Not chkResize.Checked Then Return Original
+        If rbResizePercentage.Checked Then
+            Return New Size(Math.Round(Original.Width * CInt(txtPercentageW.Text) / 100), Math.Round(Original.Height * CInt(txtPercentageH.Text) / 100))
+        End If
+        Dim W, H As Integer 'a blank box stays 0: not given
+        If txtAbsoluteW.Text.Trim <> "" Then W = CInt(txtAbsoluteW.Text)
+        If txtAbsoluteH.Text.Trim <> "" Then H = CInt(txtAbsoluteH.Text)
+        If W = 0 And H = 0 Then Return Original
+        If chkNoResizeSmallImage.Checked And (W = 0 Or Original.Width <= W) And (H = 0 Or Original.Height <= H) Then Return Original
+        If W > 0 And H > 0 And Not chkAspectRatio.Checked Then Return New Size(W, H)
+        Dim Scale As Double
+        If W = 0 Then
+            Scale = H / Original.Height
+        ElseIf H = 0 Then
+            Scale = W / Original.Width
+        Else
+            Scale = Math.Min(W / Original.Width, H / Original.Height)
+        End If
+        Return New Size(Math.Round(Original.Width * Scale), Math.Round(Original.Height * Scale))
+    End Function
+
+    ''' <summary>
+    ''' The saved file's name without extension: the source's own name, or the rename format with
+    ''' its macros filled in. Number is the image's place in the batch, from 1.
+    ''' </summary>
+    Private Function OutputName(ByVal SourcePath As String, ByVal Number As Integer) As String
+        Dim Name As String = IO.Path.GetFileNameWithoutExtension(SourcePath)
+        If Not chkRename.Checked Then Return Name
+        ' Longer macros go first, so [#] does not eat into [##], and [O] last, so a source name
+        ' is never read as a macro.
+        Return txtRenameFormat.Text.Replace("[####]", Number.ToString("0000")).Replace("[###]", Number.ToString("000")) _
+            .Replace("[##]", Number.ToString("00")).Replace("[#]", Number.ToString) _
+            .Replace("[DD]", Now.ToString("ddMMyyyy")).Replace("[D]", Now.ToString("MMddyyyy")).Replace("[O]", Name)
+    End Function
+
 #End Region
 
 
