@@ -11,6 +11,7 @@ Public Class StartTests
         Dim title As String = Nothing
         Dim firstList As String() = Nothing, laterList As String() = Nothing
         Dim handedOver As Boolean
+        htTips.Clear() 'as in a new process, which reads Tips.xml once
         Answering(Sub() Main.Main(New String() {a, b}),
                   Reply(DialogResult.No),
                   Press(Of frmSplash)(Function(s) s.btnContinueExit),
