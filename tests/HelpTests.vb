@@ -67,4 +67,20 @@ Public Class HelpTests
             window.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AboutNamesTheProductAndItsVersion()
+        Dim window As frmMain = OpenWindow(Picture(NewFolder(), "a.png", 20, 20, ImageFormat.Png))
+        Dim version As String = Nothing
+        Answering(Sub() window.MenuItem50.PerformClick(),
+                  Function(f)
+                      Dim about As frmAbout = TryCast(f, frmAbout)
+                      If about Is Nothing Then Return False
+                      version = about.lblProduct.Text & " " & about.lblVersion.Text
+                      about.btnOK.PerformClick()
+                      Return True
+                  End Function)
+        Assert.Equal("uMark Professional Version 1.2", version)
+        window.Close()
+    End Sub
 End Class
