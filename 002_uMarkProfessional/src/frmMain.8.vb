@@ -596,7 +596,7 @@ Partial Public Class frmMain
         Dim Count As Integer
         For Each Item As ListViewItem In lvImages.Items
             Dim Source As Image = Image.FromFile(Item.Text)
-            Dim Format As ImageFormat = Source.RawFormat
+            Dim SourceFormat As ImageFormat = Source.RawFormat
             Dim Target As Image = Source
             ' The text is drawn first and the logo over it, as in the preview.
             If bText Then Target = AddText(Target)
@@ -623,7 +623,7 @@ Partial Public Class frmMain
                 Case "TIF"
                     Target.Save(SaveName & ".tif", ImageFormat.Tiff)
                 Case Else 'Same as source
-                    Target.Save(SaveName & IO.Path.GetExtension(Item.Text), Format)
+                    Target.Save(SaveName & IO.Path.GetExtension(Item.Text), SourceFormat)
             End Select
             Target.Dispose()
         Next
@@ -759,12 +759,8 @@ Partial Public Class frmMain
         ' Blank is valid here: absolute resizing takes a width, a height or both. Input that is
         ' not a number, or is negative, is cleared.
         Dim txtAbsolute As TextBox = CType(sender, TextBox)
-        If txtAbsolute.Text.Trim = "" Then
-        ElseIf Not IsNumeric(txtAbsolute.Text) Then
-            txtAbsolute.Text = ""
-        ElseIf CInt(txtAbsolute.Text) < 0 Then
-            txtAbsolute.Text = ""
-        End If
+        If txtAbsolute.Text.Trim = "" Then Exit Sub
+        If Not IsNumeric(txtAbsolute.Text) OrElse CInt(txtAbsolute.Text) < 0 Then txtAbsolute.Text = ""
     End Sub
 
 #End Region
