@@ -22,5 +22,15 @@ Public Class UninstallerTests
         Assert.False(File.Exists(Path.Combine(folder, "uMarkLicense.ulc")))
         Assert.Empty(Directory.GetFiles(Path.Combine(folder, "Settings/Text")))
         Assert.Empty(Directory.GetFiles(Path.Combine(folder, "Settings/Logo")))
+
+        ' A user who never saved a text preset has no Text folder: the logo presets still go.
+        Directory.Delete(Path.Combine(folder, "Settings/Text"))
+        Try
+            File.WriteAllText(Path.Combine(folder, "Settings/Logo/c.usl"), "<LogoSettings/>")
+            Reflection.Assembly.LoadFrom(Path.Combine(folder, "Uninstaller.exe")).EntryPoint.Invoke(Nothing, Nothing)
+            Assert.Empty(Directory.GetFiles(Path.Combine(folder, "Settings/Logo")))
+        Finally
+            Directory.CreateDirectory(Path.Combine(folder, "Settings/Text"))
+        End Try
     End Sub
 End Class

@@ -40,13 +40,17 @@ Module Main
         Dim strFile As String
         Dim strDir As String
         ' Only files directly inside each presets folder are deleted. Subfolders and the folders
-        ' themselves remain.
-        For Each strFile In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Text")
-            System.IO.File.Delete(strFile)
-        Next
-        For Each strDir In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Logo")
-            System.IO.File.Delete(strDir)
-        Next
+        ' themselves remain, and a folder that was never made is skipped.
+        If System.IO.Directory.Exists(Application.StartupPath & "\Settings\Text") Then
+            For Each strFile In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Text")
+                System.IO.File.Delete(strFile)
+            Next
+        End If
+        If System.IO.Directory.Exists(Application.StartupPath & "\Settings\Logo") Then
+            For Each strDir In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Logo")
+                System.IO.File.Delete(strDir)
+            Next
+        End If
 
 	End Sub
 	Sub SetRegValue(ByVal HKey As Microsoft.Win32.RegistryKey, ByVal SubKey As String, ByVal ValueName As String, ByVal ValueData As String)
@@ -65,10 +69,11 @@ Module Main
 	Function GetRegValue(ByVal HKey As Microsoft.Win32.RegistryKey, ByVal SubKey As String, ByVal ValueName As String) As String
 		Try
 			Dim TempKey As Microsoft.Win32.RegistryKey
-			' CreateSubKey opens the key, creating it if absent. Any failure leaves the result
-			' Nothing.
-			TempKey = HKey.CreateSubKey(SubKey)
+			' OpenSubKey opens the key for reading and creates nothing. An absent key, or any
+			' other failure, leaves the result Nothing.
+			TempKey = HKey.OpenSubKey(SubKey)
 			GetRegValue = CType(TempKey.GetValue(ValueName), String)
+			TempKey.Close()
 		Catch ex As Exception
 		End Try
 		
@@ -78,7 +83,9 @@ Module Main
 		Try 
 			' DeleteSubKeyTree throws on a missing key, so existence is checked first. Other
 			' errors are swallowed so one failed key does not stop the rest of the cleanup.
-			If Not HKey.OpenSubKey(SubKey) Is Nothing Then
+			Dim TempKey As Microsoft.Win32.RegistryKey = HKey.OpenSubKey(SubKey)
+			If Not TempKey Is Nothing Then
+				TempKey.Close()
 				HKey.DeleteSubKeyTree(SubKey)
 			End If
 		Catch ex As Exception
