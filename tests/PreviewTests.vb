@@ -1,4 +1,5 @@
 Imports System.Drawing.Imaging
+Imports System.Threading.Tasks
 
 Public Class PreviewTests
     <Fact>
@@ -29,6 +30,28 @@ Public Class PreviewTests
             Next
         Next
         Assert.True(marked)
+
+        ' Horizontal tiling of a text that measures nothing, with no spacing, still ends.
+        WatermarkText = "" : TextHTiling = True : TextVTiling = False : TextHSpacing = 0
+        Dim tiling As Task = Task.Run(Sub() AddText(shown).Dispose())
+        Assert.True(tiling.Wait(TimeSpan.FromSeconds(30)), "tiling never ends")
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FitWindowScalesAnImageTheShrunkWindowNoLongerFitsAndReleasesTheImageShownBefore()
+        Dim folder As String = NewFolder()
+        Dim window As frmMain = OpenWindow(Picture(folder, "a.png", 300, 300, ImageFormat.Png), Picture(folder, "b.png", 300, 300, ImageFormat.Png))
+        Dim before As Image = window.picPreview.Image
+        Assert.Equal(PictureBoxSizeMode.Normal, window.picPreview.SizeMode)
+        window.Width -= 150
+        Assert.True(window.picPreview.Width < 300)
+        Assert.Equal(PictureBoxSizeMode.StretchImage, window.picPreview.SizeMode)
+
+        window.lvImages.SelectedItems.Clear()
+        window.lvImages.Items(0).Selected = True
+        Assert.NotSame(before, window.picPreview.Image)
+        Assert.Throws(Of ArgumentException)(Function() before.Width)
         window.Close()
     End Sub
 End Class

@@ -57,6 +57,24 @@ Public Class SettingsTests
         Assert.Equal("25", window.txtHSpacing.Text)
         Assert.Equal("Text round trip", window.sbMain.Panels(2).Text)
 
+        ' Delete keeps the dialog open on the list without the deleted setting.
+        Dim deleted As Boolean
+        Answering(Sub() window.MenuItem32.PerformClick(),
+                  Function(f)
+                      Dim dialog As frmLoadSetings = TryCast(f, frmLoadSetings)
+                      If dialog Is Nothing Then Return False
+                      If Not deleted Then
+                          dialog.lbSettings.SelectedItem = "Text round trip"
+                          dialog.Button1.PerformClick()
+                          deleted = True
+                          Return False
+                      End If
+                      Assert.DoesNotContain("Text round trip", dialog.lbSettings.Items.Cast(Of String)())
+                      dialog.btnCancel.PerformClick()
+                      Return True
+                  End Function)
+        Assert.False(File.Exists(Application.StartupPath & "/Settings/Text/Text round trip.ust"))
+
         Dim saved As Integer = Directory.GetFiles(Application.StartupPath & "/Settings/Text").Length
         Answering(Sub() window.MenuItem31.PerformClick(), Reply(DialogResult.No), Type("   "))
         Assert.Equal(saved, Directory.GetFiles(Application.StartupPath & "/Settings/Text").Length)
@@ -67,7 +85,7 @@ Public Class SettingsTests
     Public Sub SavedLogoSettingsLoadBack()
         Dim folder As String = NewFolder()
         Dim window As frmMain = OpenWindow(Picture(folder, "a.png", 60, 40, ImageFormat.Png))
-        Dim logo As String = Picture(folder, "logo.bmp", 10, 10, ImageFormat.Bmp)
+        Dim logo As String = Picture(folder, "Tom & Jerry.bmp", 10, 10, ImageFormat.Bmp)
         LoadedLogoSettings = ""
         window.txtLogoPath.Text = logo
         window.tbLogoOpacity.Value = 80
@@ -78,6 +96,7 @@ Public Class SettingsTests
         window.txtLogoX.Text = "7"
         window.txtLogoY.Text = "9"
         window.chkLogoVTiling.Checked = True
+        Assert.True(window.txtLogoVSpacing.Enabled)
         window.txtLogoVSpacing.Text = "15"
         Answering(Sub() window.MenuItem34.PerformClick(), Type("Logo round trip"))
 
@@ -87,6 +106,7 @@ Public Class SettingsTests
         window.lblTransColor.BackColor = Color.White
         window.nudLogoRotateDegree.Value = 0
         window.chkLogoVTiling.Checked = False
+        Assert.False(window.txtLogoVSpacing.Enabled)
         window.rbPresetLogo.Checked = True
         window.txtLogoX.Text = "0"
         window.txtLogoVSpacing.Text = "10"

@@ -242,7 +242,7 @@ Module Main
 
                 End If
                 tgrPic.DrawString(WatermarkText, TextFont, brWmText, TextX2, TextY2)
-                x = x + (TextHSpacing + rectWidth)
+                x = x + Math.Max(1, TextHSpacing + rectWidth)
             End While
 
         ElseIf TextHTiling = False And TextVTiling = True Then
@@ -255,7 +255,7 @@ Module Main
 
                 End If
                 tgrPic.DrawString(WatermarkText, TextFont, brWmText, TextX2, TextY2)
-                y = y + (TextVSpacing + rectHeight)
+                y = y + Math.Max(1, TextVSpacing + rectHeight)
             End While
 
         ElseIf TextHTiling = True And TextVTiling = True Then
@@ -269,15 +269,16 @@ Module Main
 
                     End If
                     tgrPic.DrawString(WatermarkText, TextFont, brWmText, TextX2, TextY2)
-                    x = x + (TextHSpacing + rectWidth)
+                    x = x + Math.Max(1, TextHSpacing + rectWidth)
                 End While
                 x = 0 + (rectWidth / 2)
 
-                y = y + (TextVSpacing + rectHeight)
+                y = y + Math.Max(1, TextVSpacing + rectHeight)
             End While
         End If
 
         'And return our watermarked image
+        tgrPic.Dispose() : brWmText.Dispose() : brWmTextShadow.Dispose()
         Return Target
     End Function
 #End Region
@@ -466,7 +467,7 @@ Module Main
 
                 Dim destRect As New Rectangle(LogoX2, LogoY2, Logo.Width, Logo.Height)
                 tgrPic.DrawImage(Logo, destRect, 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, ImAttributes)
-                x = x + (LogoHSpacing + rectWidth)
+                x = x + Math.Max(1, LogoHSpacing + rectWidth)
             End While
 
         ElseIf LogoHTiling = False And LogoVTiling = True Then
@@ -477,7 +478,7 @@ Module Main
                 Dim destRect As New Rectangle(LogoX2, LogoY2, Logo.Width, Logo.Height)
                 tgrPic.DrawImage(Logo, destRect, 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, ImAttributes)
 
-                y = y + (LogoVSpacing + rectHeight)
+                y = y + Math.Max(1, LogoVSpacing + rectHeight)
             End While
 
         ElseIf LogoHTiling = True And LogoVTiling = True Then
@@ -488,14 +489,15 @@ Module Main
                     tgrPic.RotateTransform(LogoRotateDegree)
                     Dim destRect As New Rectangle(LogoX2, LogoY2, Logo.Width, Logo.Height)
                     tgrPic.DrawImage(Logo, destRect, 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, ImAttributes)
-                    x = x + (LogoHSpacing + rectWidth)
+                    x = x + Math.Max(1, LogoHSpacing + rectWidth)
                 End While
                 x = 0 + (rectWidth / 2)
 
-                y = y + (LogoVSpacing + rectHeight)
+                y = y + Math.Max(1, LogoVSpacing + rectHeight)
             End While
         End If
 
+        tgrPic.Dispose() : ImAttributes.Dispose()
         Return Target
     End Function
 #End Region
@@ -521,6 +523,7 @@ Module Main
         tgrPic.DrawString("uMark Professional Trial" & Chr(13) & Chr(10) & "www.landaren.com/umark", uMarkFont, brWmText, x, y)
 
         'And return our watermarked image
+        tgrPic.Dispose() : uMarkFont.Dispose() : brWmText.Dispose()
         Return Target
     End Function
 #End Region
@@ -646,7 +649,7 @@ Module Main
         'Now shuffle the array elements.
         For i = 0 To 50
             ' Pick a random index.
-            num = rnd.Next(0, Len - 1)
+            num = rnd.Next(0, Len)
             If ToEnd Then
                 ' Swap the picked element with the first one.
                 lastnum = Nums(0)

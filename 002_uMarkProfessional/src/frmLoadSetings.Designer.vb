@@ -57,7 +57,7 @@ Partial Class frmLoadSetings
         '
         'Button1
         '
-        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.None
         Me.Button1.Location = New System.Drawing.Point(128, 232)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 2

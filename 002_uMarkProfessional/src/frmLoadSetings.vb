@@ -96,6 +96,8 @@ Partial Public Class frmLoadSetings
     ''' matches the folder again.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' A name left by an earlier Load may be the one deleted, so only Load sets it again.
+        LoadFileName = ""
         If _Mode = LoadMode.Text Then
             ' File.Delete raises no error when the file is already gone.
             IO.File.Delete(Application.StartupPath & "\Settings\Text\" & lbSettings.SelectedItem & ".ust")

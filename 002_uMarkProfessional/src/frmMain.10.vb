@@ -92,6 +92,8 @@ Partial Public Class frmMain
                     hsbar.Enabled = False
                     ' Only shrinks. Images that already fit the panel keep their own size.
                     If PreviewImage.Width > pnlPreview.Width Or PreviewImage.Height > pnlPreview.Height Then
+                        ' The image is stretched into the smaller box, not cropped.
+                        picPreview.SizeMode = PictureBoxSizeMode.StretchImage
                         ' Comparing aspect ratios picks the side that limits the fit. Example: a
                         ' 2000 x 1000 image (2.0) in an 800 x 600 panel (1.33) gets width 800 and
                         ' height 400.

@@ -47,7 +47,10 @@ Partial Public Class frmMain
                     ' them disabled.
                     vsbar.Maximum = 0 : vsbar.LargeChange = 1 : vsbar.SmallChange = 1 : vsbar.Enabled = False
                     hsbar.Maximum = 0 : hsbar.LargeChange = 1 : hsbar.SmallChange = 1 : hsbar.Enabled = False
-                    PreviewImage = Image.FromFile(lvImages.SelectedItems(0).Text)
+                    ' The image shown before is released once the new one has loaded.
+                    Dim Loaded As Image = Image.FromFile(lvImages.SelectedItems(0).Text)
+                    If Not PreviewImage Is Nothing Then PreviewImage.Dispose()
+                    PreviewImage = Loaded
                     picPreview.Image = PreviewImage
                     picPreview.Width = PreviewImage.Width
                     picPreview.Height = PreviewImage.Height
@@ -81,7 +84,9 @@ Partial Public Class frmMain
                 ElseIf PreviewMode = 1 Then
                     vsbar.Maximum = 0 : vsbar.LargeChange = 1 : vsbar.SmallChange = 1 : vsbar.Enabled = False
                     hsbar.Maximum = 0 : hsbar.LargeChange = 1 : hsbar.SmallChange = 1 : hsbar.Enabled = False
-                    PreviewImage = Image.FromFile(lvImages.SelectedItems(0).Text)
+                    Dim Loaded As Image = Image.FromFile(lvImages.SelectedItems(0).Text)
+                    If Not PreviewImage Is Nothing Then PreviewImage.Dispose()
+                    PreviewImage = Loaded
                     picPreview.SizeMode = PictureBoxSizeMode.StretchImage
                     picPreview.Image = PreviewImage
                     If PreviewImage.Width > pnlPreview.Width Or PreviewImage.Height > pnlPreview.Height Then
@@ -290,12 +295,17 @@ Partial Public Class frmMain
             If bText = True And bLogo = False Then
                 picPreview.Image = AddText(PreviewImage)
             ElseIf bText = False And bLogo = True Then
-                ' The logo is read from disk again on every preview refresh.
-                picPreview.Image = AddLogo(PreviewImage, Image.FromFile(txtLogoPath.Text))
+                ' The logo is read from disk again on every preview refresh, and released once
+                ' drawn.
+                Using Logo As Image = Image.FromFile(txtLogoPath.Text)
+                    picPreview.Image = AddLogo(PreviewImage, Logo)
+                End Using
             ElseIf bText = True And bLogo = True Then
                 ' With both enabled, the text is drawn first and the logo is stamped over the
                 ' result.
-                picPreview.Image = AddLogo(AddText(PreviewImage), Image.FromFile(txtLogoPath.Text))
+                Using Logo As Image = Image.FromFile(txtLogoPath.Text)
+                    picPreview.Image = AddLogo(AddText(PreviewImage), Logo)
+                End Using
             Else
                 picPreview.Image = PreviewImage
             End If
@@ -349,7 +359,8 @@ Partial Public Class frmMain
         ' GDI+ rotates clockwise on screen because y grows downward, so 90 points the line
         ' straight down.
         g.RotateTransform(nudRotateDegree.Value)
-        g.DrawLine(New Pen(Color.Blue), 0, 0, 10, 0)
+        g.DrawLine(Pens.Blue, 0, 0, 10, 0)
+        g.Dispose()
         picRotate.Image = i
         LoadPreview()
     End Sub

@@ -156,8 +156,8 @@ Partial Public Class frmMain
                 Label14.Enabled = True
             End If
         End If
-        txtHSpacing.Enabled = chkHTiling.Checked
-        txtVSpacing.Enabled = chkVTiling.Checked
+        txtLogoHSpacing.Enabled = chkLogoHTiling.Checked
+        txtLogoVSpacing.Enabled = chkLogoVTiling.Checked
     End Sub
 
 #Region " Text Tab "
@@ -336,7 +336,8 @@ Partial Public Class frmMain
         ' the middle. GDI+ has y pointing down, so positive angles turn clockwise.
         E1.TranslateTransform(10, 10)
         E1.RotateTransform(Convert.ToSingle(Me.nudLogoRotateDegree.Value))
-        E1.DrawLine(New Pen(Color.Blue), 0, 0, 10, 0)
+        E1.DrawLine(Pens.Blue, 0, 0, 10, 0)
+        E1.Dispose()
 
         picLogoRotate.Image = NewRotateDegree
 
@@ -627,6 +628,7 @@ Partial Public Class frmMain
             End Select
             Target.Dispose()
         Next
+        If bLogo Then Logo.Dispose()
         MsgBox(Count & " watermarked images were saved in " & txtSavePath.Text, MsgBoxStyle.Information)
     End Sub
 

@@ -240,7 +240,7 @@ Partial Public Class frmMain
         ' wrappers do not affect reading.
         swr.WriteLine("<?xml version=""1.0""?>")
         swr.WriteLine("<LogoSettings>")
-        swr.WriteLine("<LogoPath>" & txtLogoPath.Text & "</LogoPath>")
+        swr.WriteLine("<LogoPath>" & Security.SecurityElement.Escape(txtLogoPath.Text) & "</LogoPath>")
         swr.WriteLine("<Opacity>" & tbLogoOpacity.Value.ToString & "</Opacity>")
         ' Booleans are stored as 0/1. The loader reads them back with CBool(CInt(...)).
         swr.WriteLine("<TransColor>" & BooleanToShort(chkTransColor.Checked).ToString & "</TransColor>")
