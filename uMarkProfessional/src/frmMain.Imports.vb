@@ -18,11 +18,7 @@ Imports Microsoft.Win32
 
 #End Region
 
-#Region " Spacer "
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 End Class
-
-#End Region
