@@ -38,7 +38,6 @@ Module Main
         If System.IO.File.Exists(Application.StartupPath & "\uMarkLicense.ulc") Then System.IO.File.Delete(Application.StartupPath & "\uMarkLicense.ulc")
 
         Dim strFile As String
-        Dim strDir As String
         ' Only files directly inside each presets folder are deleted. Subfolders and the folders
         ' themselves remain, and a folder that was never made is skipped.
         If System.IO.Directory.Exists(Application.StartupPath & "\Settings\Text") Then
@@ -47,8 +46,8 @@ Module Main
             Next
         End If
         If System.IO.Directory.Exists(Application.StartupPath & "\Settings\Logo") Then
-            For Each strDir In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Logo")
-                System.IO.File.Delete(strDir)
+            For Each strFile In System.IO.Directory.GetFiles(Application.StartupPath & "\Settings\Logo")
+                System.IO.File.Delete(strFile)
             Next
         End If
 

@@ -241,7 +241,7 @@ Partial Public Class frmMain
         LoadPreview()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext1.Click
+    Private Sub btnNext1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext1.Click
         ' Index 1 is the text tab once the pages have been added.
         TabControl1.SelectedIndex = 1
     End Sub
@@ -408,7 +408,7 @@ Partial Public Class frmMain
         nudRotateDegree.Value = 135
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' The degree menu opens at the button's top-left corner.
         conmnuDegrees.Show(Button2, New Point(0, 0))
     End Sub

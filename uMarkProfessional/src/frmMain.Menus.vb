@@ -414,7 +414,7 @@ Partial Public Class frmMain
         Me.LoadPreview()
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpecialChar.Click
+    Private Sub btnSpecialChar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpecialChar.Click
         Dim frmSC As New frmSpecialChar
         frmSC.ShowDialog(Me)
         ' An empty SpecialChar means the dialog closed without a choice. Otherwise the character

@@ -331,13 +331,13 @@ Partial Public Class frmMain
 
     Private Sub nudLogoRotateDegree_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLogoRotateDegree.ValueChanged
         Dim NewRotateDegree As New Bitmap(20, 20)
-        Dim E1 As Graphics = Graphics.FromImage(NewRotateDegree)
+        Dim g As Graphics = Graphics.FromImage(NewRotateDegree)
         ' Moves the origin to the centre of the 20 by 20 icon, so the 10-pixel line spins around
         ' the middle. GDI+ has y pointing down, so positive angles turn clockwise.
-        E1.TranslateTransform(10, 10)
-        E1.RotateTransform(Convert.ToSingle(Me.nudLogoRotateDegree.Value))
-        E1.DrawLine(Pens.Blue, 0, 0, 10, 0)
-        E1.Dispose()
+        g.TranslateTransform(10, 10)
+        g.RotateTransform(Convert.ToSingle(Me.nudLogoRotateDegree.Value))
+        g.DrawLine(Pens.Blue, 0, 0, 10, 0)
+        g.Dispose()
 
         picLogoRotate.Image = NewRotateDegree
 

@@ -15,7 +15,7 @@ Public Class frmSpecialChar
         Next
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' MultiSelect is off, so any count but one means no selection, and the empty string tells
         ' the editor to insert nothing.
         If lvChars.SelectedItems.Count = 1 Then
