@@ -163,31 +163,31 @@ Module Main
                 Case 0 'We use custom gravity
                     x = TextX + (rectWidth / 2)
                     y = TextY + (rectHeight / 2)
-                Case 1 'NorthWest
+                Case ContentAlignment.TopLeft 'NorthWest
                     x = 0 + (rectWidth / 2)
                     y = 0 + (rectHeight / 2)
-                Case 2 'North
+                Case ContentAlignment.TopCenter 'North
                     x = Target.Width / 2
                     y = 0 + (rectHeight / 2)
-                Case 4 'NorthEast
+                Case ContentAlignment.TopRight 'NorthEast
                     x = Target.Width - (rectWidth / 2)
                     y = 0 + (rectHeight / 2)
-                Case 16 'West
+                Case ContentAlignment.MiddleLeft 'West
                     x = 0 + (rectWidth / 2)
                     y = Target.Height / 2
-                Case 32 'Center
+                Case ContentAlignment.MiddleCenter 'Center
                     x = Target.Width / 2
                     y = Target.Height / 2
-                Case 64 'East
+                Case ContentAlignment.MiddleRight 'East
                     x = Target.Width - (rectWidth / 2)
                     y = Target.Height / 2
-                Case 256 'SouthWest
+                Case ContentAlignment.BottomLeft 'SouthWest
                     x = 0 + (rectWidth / 2)
                     y = Target.Height - (rectHeight / 2)
-                Case 512 'South
+                Case ContentAlignment.BottomCenter 'South
                     x = Target.Width / 2
                     y = Target.Height - (rectHeight / 2)
-                Case 1024 'SouthEast
+                Case ContentAlignment.BottomRight 'SouthEast
                     x = Target.Width - (rectWidth / 2)
                     y = Target.Height - (rectHeight / 2)
             End Select
@@ -356,31 +356,31 @@ Module Main
                 Case 0 'We use custom gravity
                     x = LogoX + (rectWidth / 2)
                     y = LogoY + (rectHeight / 2)
-                Case 1 'NorthWest
+                Case ContentAlignment.TopLeft 'NorthWest
                     x = 0 + (rectWidth / 2)
                     y = 0 + (rectHeight / 2)
-                Case 2 'North
+                Case ContentAlignment.TopCenter 'North
                     x = Target.Width / 2
                     y = 0 + (rectHeight / 2)
-                Case 4 'NorthEast
+                Case ContentAlignment.TopRight 'NorthEast
                     x = Target.Width - (rectWidth / 2)
                     y = 0 + (rectHeight / 2)
-                Case 16 'West
+                Case ContentAlignment.MiddleLeft 'West
                     x = 0 + (rectWidth / 2)
                     y = Target.Height / 2
-                Case 32 'Center
+                Case ContentAlignment.MiddleCenter 'Center
                     x = Target.Width / 2
                     y = Target.Height / 2
-                Case 64 'East
+                Case ContentAlignment.MiddleRight 'East
                     x = Target.Width - (rectWidth / 2)
                     y = Target.Height / 2
-                Case 256 'SouthWest
+                Case ContentAlignment.BottomLeft 'SouthWest
                     x = 0 + (rectWidth / 2)
                     y = Target.Height - (rectHeight / 2)
-                Case 512 'South
+                Case ContentAlignment.BottomCenter 'South
                     x = Target.Width / 2
                     y = Target.Height - (rectHeight / 2)
-                Case 1024 'SouthEast
+                Case ContentAlignment.BottomRight 'SouthEast
                     x = Target.Width - (rectWidth / 2)
                     y = Target.Height - (rectHeight / 2)
             End Select

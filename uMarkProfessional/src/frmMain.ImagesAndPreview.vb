@@ -16,7 +16,7 @@ Partial Public Class frmMain
                 End If
             Next
             ' A width of -1 sizes the column to its longest entry.
-            lvImages.Columns(0).Width = -1
+            ImagePath.Width = -1
             Me.CheckImageCount()
         End If
     End Sub
@@ -55,8 +55,8 @@ Partial Public Class frmMain
                     picPreview.Width = PreviewImage.Width
                     picPreview.Height = PreviewImage.Height
                     picPreview.SizeMode = PictureBoxSizeMode.Normal
-                    sbMain.Panels(0).Text = System.IO.Path.GetFileName(lvImages.SelectedItems(0).Text)
-                    sbMain.Panels(1).Text = picPreview.Image.Width.ToString & " x " & picPreview.Image.Height.ToString
+                    sbPnlImageName.Text = System.IO.Path.GetFileName(lvImages.SelectedItems(0).Text)
+                    sbPnlImageDimensions.Text = picPreview.Image.Width.ToString & " x " & picPreview.Image.Height.ToString
                     If picPreview.Image.Height > pnlPreview.Height Then
                         vsbar.Enabled = True
                         ' The scroll range is how far the image overhangs the panel; Value is the

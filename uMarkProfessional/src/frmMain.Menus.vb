@@ -43,12 +43,12 @@ Partial Public Class frmMain
                         If isUnderline = True Then
                             ' Underline is FontStyle value 4 and Strikeout is 8. These are added
                             ' to the stored style, so a stored Bold (1) with underline on gives 5.
-                            fStyle += 4
+                            fStyle += FontStyle.Underline
                         End If
                     ElseIf tReader.Name = "Strike" And tReader.NodeType = XmlNodeType.Element Then
                         isStrikeout = CBool(CInt(tReader.ReadString))
                         If isStrikeout = True Then
-                            fStyle += 8
+                            fStyle += FontStyle.Strikeout
                         End If
                     ElseIf tReader.Name = "Shadow" And tReader.NodeType = XmlNodeType.Element Then
                         chkShadow.Checked = CBool(CInt(tReader.ReadString))
@@ -107,10 +107,9 @@ Partial Public Class frmMain
             Me.CanLoad = True
             TabControl1.SelectedIndex = 1
             Me.LoadPreview()
-            ' Remembering the loaded name lets a later save offer to overwrite it. Status panel 2
-            ' shows the text setting name and panel 3 the logo one.
+            ' Remembering the loaded name lets a later save offer to overwrite it.
             LoadedTextSettings = LoadFileName
-            sbMain.Panels(2).Text = LoadedTextSettings
+            sbPnlTextSettingName.Text = LoadedTextSettings
         End If
         ' This runs even when no file was chosen, so preview loading is re-enabled after a
         ' cancelled dialog.
@@ -127,7 +126,7 @@ Partial Public Class frmMain
             SetName = InputBox("Enter the name for the current setting", "Save Text Watermark Settings")
             overw = True
         Else
-            If MsgBox("Overwrite existing settings on " & LoadedTextSettings & "?", 36) = MsgBoxResult.Yes Then
+            If MsgBox("Overwrite existing settings on " & LoadedTextSettings & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 SetName = LoadedTextSettings
                 overw = False
             Else
@@ -144,11 +143,11 @@ Partial Public Class frmMain
         FileName = Application.StartupPath & "\Settings\Text\" & SetName & ".ust"
 
         If File.Exists(FileName) And overw = True Then
-            If MsgBox("A setting with the same name exists. Overwrite?", 36) = MsgBoxResult.No Then Exit Sub
+            If MsgBox("A setting with the same name exists. Overwrite?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         End If
 
         LoadedTextSettings = SetName
-        sbMain.Panels(2).Text = LoadedTextSettings
+        sbPnlTextSettingName.Text = LoadedTextSettings
 
         Dim swr As New StreamWriter(FileName, False)
 
@@ -205,8 +204,7 @@ Partial Public Class frmMain
             SetName = InputBox("Enter the name for the current setting", "Save Logo Watermark Settings")
             overw = True
         Else
-            ' 36 is Yes/No buttons (4) plus the question icon (32).
-            If MsgBox("Overwrite existing settings on " & LoadedLogoSettings & "?", 36) = MsgBoxResult.Yes Then
+            If MsgBox("Overwrite existing settings on " & LoadedLogoSettings & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 SetName = LoadedLogoSettings
                 overw = False
             Else
@@ -225,12 +223,12 @@ Partial Public Class frmMain
         FileName = Application.StartupPath & "\Settings\Logo\" & SetName & ".usl"
 
         If File.Exists(FileName) And overw = True Then
-            If MsgBox("A setting with the same name exists. Overwrite?", 36) = MsgBoxResult.No Then Exit Sub
+            If MsgBox("A setting with the same name exists. Overwrite?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         End If
 
         ' The name and status panel are updated before the file is written.
         LoadedLogoSettings = SetName
-        sbMain.Panels(3).Text = LoadedLogoSettings
+        sbPnlLogoSettingName.Text = LoadedLogoSettings
 
         ' False truncates any existing file of that name instead of appending to it.
         Dim swr As New StreamWriter(FileName, False)
@@ -342,7 +340,7 @@ Partial Public Class frmMain
             TabControl1.SelectedIndex = 2
             Me.LoadPreview()
             LoadedLogoSettings = LoadFileName
-            sbMain.Panels(3).Text = LoadedLogoSettings
+            sbPnlLogoSettingName.Text = LoadedLogoSettings
         End If
         Me.CanLoad = True
     End Sub
@@ -449,8 +447,7 @@ Partial Public Class frmMain
         " check the Preserver Aspect Ratio option. This will ensure that the image is resized proportionately. If " & _
         "this option is not selected and both the height and the width are specified then the image will be resized " & _
         "regardless of the aspect ratio of width and height."
-        ' 64 shows the information icon with an OK button.
-        MsgBox(msg, 64)
+        MsgBox(msg, MsgBoxStyle.Information)
     End Sub
 
     Private Sub picPreview_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPreview.MouseDown
@@ -525,7 +522,7 @@ Partial Public Class frmMain
             End If
         Next
         ' A width of -1 sizes the column to its longest item.
-        lvImages.Columns(0).Width = -1
+        ImagePath.Width = -1
         CheckImageCount()
         Me.TopMost = False
     End Sub
@@ -540,11 +537,11 @@ Partial Public Class frmMain
         ' Any mismatch with the reported version is treated as an update, not only a higher
         ' version.
         If MarketVersion <> LatestVersion Then
-            If MsgBox("A new version of uMark Professional is available. Would you like to download it now?", 36) = MsgBoxResult.Yes Then
+            If MsgBox("A new version of uMark Professional is available. Would you like to download it now?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Process.Start("http://www.vendor.example/umark/DownloadUmark.aspx?o=PrpTrial")
             End If
         Else
-            MsgBox("No updates available. You are having the most recent version of uMark Professional.", 64)
+            MsgBox("No updates available. You are having the most recent version of uMark Professional.", MsgBoxStyle.Information)
         End If
     End Sub
 

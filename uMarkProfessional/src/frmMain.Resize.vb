@@ -47,8 +47,8 @@ Partial Public Class frmMain
 
                     ' Needs a selected list item, because SelectedItems(0) throws when the
                     ' selection is empty.
-                    sbMain.Panels(0).Text = IO.Path.GetFileName(lvImages.SelectedItems(0).Text)
-                    sbMain.Panels(1).Text = picPreview.Image.Width.ToString + " x " + picPreview.Image.Height.ToString
+                    sbPnlImageName.Text = IO.Path.GetFileName(lvImages.SelectedItems(0).Text)
+                    sbPnlImageDimensions.Text = picPreview.Image.Width.ToString + " x " + picPreview.Image.Height.ToString
                     If picPreview.Image.Height > pnlPreview.Height Then 'Preview image height > Panel
                         vsbar.Enabled = True
                         ' Example: an image 1000 high in a 600 panel gives Maximum 400,

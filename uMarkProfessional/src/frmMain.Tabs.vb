@@ -200,9 +200,9 @@ Partial Public Class frmMain
         Dim Temp As Integer = btnPosition.TextAlign * 2
         ' 8, 128 and 2048 are not positions. 8 and 128 jump to the next row, and 2048 wraps to
         ' TopLeft. For example, BottomRight 1024 * 2 = 2048 becomes 1.
-        If Temp = 8 Then Temp = 16
-        If Temp = 128 Then Temp = 256
-        If Temp = 2048 Then Temp = 1
+        If Temp = 8 Then Temp = ContentAlignment.MiddleLeft
+        If Temp = 128 Then Temp = ContentAlignment.BottomLeft
+        If Temp = 2048 Then Temp = ContentAlignment.TopLeft
         btnPosition.TextAlign = Temp
         TextPresetPlacing = CInt(btnPosition.TextAlign)
         ' A new preset anchor starts without nudge offsets.
@@ -400,9 +400,9 @@ Partial Public Class frmMain
         ' Same cycle as the text position button. TextAlign is doubled through the
         ' ContentAlignment values, skipping 8 and 128 and wrapping 2048 back to 1.
         Dim Temp As Integer = btnLogoPosition.TextAlign * 2
-        If Temp = 8 Then Temp = 16
-        If Temp = 128 Then Temp = 256
-        If Temp = 2048 Then Temp = 1
+        If Temp = 8 Then Temp = ContentAlignment.MiddleLeft
+        If Temp = 128 Then Temp = ContentAlignment.BottomLeft
+        If Temp = 2048 Then Temp = ContentAlignment.TopLeft
         btnLogoPosition.TextAlign = Temp
         LogoPresetPlacing = CInt(btnLogoPosition.TextAlign)
         LogoMoveLeft = 0
