@@ -71,7 +71,7 @@ Module Main
 			' OpenSubKey opens the key for reading and creates nothing. An absent key, or any
 			' other failure, leaves the result Nothing.
 			TempKey = HKey.OpenSubKey(SubKey)
-			GetRegValue = CType(TempKey.GetValue(ValueName), String)
+			GetRegValue = TempKey.GetValue(ValueName)
 			TempKey.Close()
 		Catch ex As Exception
 		End Try

@@ -225,7 +225,6 @@ Module Main
         If TextHTiling = False And TextVTiling = False Then
             tgrPic.TranslateTransform(x, y)
             tgrPic.RotateTransform(RotateDegree)
-            Dim stringRect As New RectangleF(TextX2, TextY2, WaterMarkTextWidth, WaterMarkTextHeight)
             If ShowShadow = True Then
                 tgrPic.DrawString(WatermarkText, TextFont, brWmTextShadow, TextX2 + 2, TextY2 + 2)
             End If

@@ -100,8 +100,7 @@ Partial Public Class frmMain
 
             ' The font is built only after the whole file is read, because its name, size and
             ' style arrive in separate elements.
-            Dim fnt As New Font(fName, CSng(fSize), fStyle)
-            TextFont = fnt
+            TextFont = New Font(fName, fSize, fStyle)
             tReader.Close()
             tReader = Nothing
             Me.CanLoad = True

@@ -204,7 +204,7 @@ Partial Public Class frmMain
         If Temp = 128 Then Temp = ContentAlignment.BottomLeft
         If Temp = 2048 Then Temp = ContentAlignment.TopLeft
         btnPosition.TextAlign = Temp
-        TextPresetPlacing = CInt(btnPosition.TextAlign)
+        TextPresetPlacing = btnPosition.TextAlign
         ' A new preset anchor starts without nudge offsets.
         TextMoveLeft = 0
         TextMoveUp = 0
@@ -335,7 +335,7 @@ Partial Public Class frmMain
         ' Moves the origin to the centre of the 20 by 20 icon, so the 10-pixel line spins around
         ' the middle. GDI+ has y pointing down, so positive angles turn clockwise.
         g.TranslateTransform(10, 10)
-        g.RotateTransform(Convert.ToSingle(Me.nudLogoRotateDegree.Value))
+        g.RotateTransform(Me.nudLogoRotateDegree.Value)
         g.DrawLine(Pens.Blue, 0, 0, 10, 0)
         g.Dispose()
 
@@ -404,7 +404,7 @@ Partial Public Class frmMain
         If Temp = 128 Then Temp = ContentAlignment.BottomLeft
         If Temp = 2048 Then Temp = ContentAlignment.TopLeft
         btnLogoPosition.TextAlign = Temp
-        LogoPresetPlacing = CInt(btnLogoPosition.TextAlign)
+        LogoPresetPlacing = btnLogoPosition.TextAlign
         LogoMoveLeft = 0
         LogoMoveUp = 0
         LoadPreview()
