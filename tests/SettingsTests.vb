@@ -39,7 +39,7 @@ Public Class SettingsTests
         window.rbPreset.Checked = True
         window.txtTextX.Text = "0"
         window.txtHSpacing.Text = "5"
-        window.sbMain.Panels(2).Text = ""
+        window.sbPnlTextSettingName.Text = ""
         Answering(Sub() window.MenuItem32.PerformClick(), Choose("Text round trip"))
 
         Assert.Equal("First line" & vbNewLine & "Tom & Jerry", window.txtText.Text)
@@ -55,7 +55,7 @@ Public Class SettingsTests
         Assert.Equal("34", window.txtTextY.Text)
         Assert.True(window.chkHTiling.Checked)
         Assert.Equal("25", window.txtHSpacing.Text)
-        Assert.Equal("Text round trip", window.sbMain.Panels(2).Text)
+        Assert.Equal("Text round trip", window.sbPnlTextSettingName.Text)
 
         ' Delete keeps the dialog open on the list without the deleted setting.
         Dim deleted As Boolean
@@ -110,7 +110,7 @@ Public Class SettingsTests
         window.rbPresetLogo.Checked = True
         window.txtLogoX.Text = "0"
         window.txtLogoVSpacing.Text = "10"
-        window.sbMain.Panels(3).Text = ""
+        window.sbPnlLogoSettingName.Text = ""
         Answering(Sub() window.MenuItem35.PerformClick(), Choose("Logo round trip"))
 
         Assert.Equal(logo, window.txtLogoPath.Text)
@@ -123,7 +123,7 @@ Public Class SettingsTests
         Assert.Equal("9", window.txtLogoY.Text)
         Assert.True(window.chkLogoVTiling.Checked)
         Assert.Equal("15", window.txtLogoVSpacing.Text)
-        Assert.Equal("Logo round trip", window.sbMain.Panels(3).Text)
+        Assert.Equal("Logo round trip", window.sbPnlLogoSettingName.Text)
         window.Close()
     End Sub
 End Class
